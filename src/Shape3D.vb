@@ -22,6 +22,10 @@ Public Class Shape3D
             Me.New(0, 0)
         End Sub
 
+        Public Sub New(ByVal x As Double, ByVal y As Double)
+            Me.New(x, y, 0)
+        End Sub
+
         Public Sub New(ByVal pt As Point)
             Me.New(pt.X, pt.Y, 0)
         End Sub

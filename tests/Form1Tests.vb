@@ -1,0 +1,98 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Each test builds Form1 as Main does, shows it and drives it through its own controls.
+''' </summary>
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly form As Form1
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        form = New Form1()
+        form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each splash As SplashScreen In Application.OpenForms.OfType(Of SplashScreen)().ToList()
+            splash.Close()
+        Next
+        form.Close()
+        form.Dispose()
+    End Sub
+
+    Private Sub SelectCamera(ByVal name As String)
+        For i As Integer = 0 To form.cmbCCD.Items.Count - 1
+            If form.cmbCCD.Items(i).ToString = name Then form.cmbCCD.SelectedIndex = i
+        Next
+    End Sub
+
+    Private Function Row(ByVal index As Integer) As String()
+        Return form.lvOutputs.Items(index).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartFadesTheSplashAndShowsLegendLS()
+        Assert.Single(Application.OpenForms.OfType(Of SplashScreen)())
+        Dim deadline As Date = Date.Now.AddSeconds(20)
+        While Application.OpenForms.OfType(Of SplashScreen)().Any() AndAlso Date.Now < deadline
+            Application.DoEvents()
+            Thread.Sleep(5)
+        End While
+        Assert.Empty(Application.OpenForms.OfType(Of SplashScreen)())
+
+        Assert.Equal(28, form.cmbCCD.Items.Count)
+        Assert.Equal("Custom", form.cmbCCD.Items(0))
+        Assert.Equal("LegendLS", form.cmbCCD.Text)
+        Assert.Equal("14.336", form.txtCCDW.Text)
+        Assert.True(form.txtFOVH.ReadOnly)
+        Assert.Equal("", form.txtFOVH.Text)
+        Assert.Equal("Calculate", form.cmbF.Text)
+        Assert.Equal("mm", form.lblWD.Text)
+        Assert.False(form.pGraphics.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub CameraChoiceLocksFillsOrUnlocksTheSensor()
+        form.cmbCCD.SelectedIndex = 0
+        Assert.False(form.txtCCDW.ReadOnly)
+        Assert.False(form.txtPelSize.ReadOnly)
+        Assert.Equal("", form.txtPelSize.Text)
+        Assert.Equal("", form.txtFormat.Text)
+
+        form.txtFOVW.Text = "200"
+        SelectCamera("LegendSC")
+        Assert.True(form.txtFOVW.ReadOnly)
+        Assert.Equal("", form.txtFOVW.Text)
+        Assert.False(form.txtFOVH.ReadOnly)
+
+        SelectCamera("Insight5403")
+        Assert.Equal({"7.04", "5.28", "4.4", "1/1.8"""}, {form.txtCCDW.Text, form.txtCCDH.Text, form.txtPelSize.Text, form.txtFormat.Text})
+        Assert.True(form.txtCCDW.ReadOnly)
+        Assert.False(form.txtFOVW.ReadOnly)
+    End Sub
+
+    <Fact>
+    Public Sub LensChoiceClearsUnlocksOrFillsTheFocalLength()
+        form.cmbF.SelectedIndex = 1
+        Assert.False(form.txtF.ReadOnly)
+        form.txtF.Text = "13"
+        form.cmbF.SelectedIndex = 0
+        Assert.True(form.txtF.ReadOnly)
+        Assert.Equal("", form.txtF.Text)
+        form.cmbF.SelectedIndex = 7
+        Assert.Equal("12.5", form.txtF.Text)
+        form.cmbF.SelectedIndex = form.cmbF.Items.Count - 1
+        Assert.Equal("100", form.txtF.Text)
+    End Sub
+
+    <Fact>
+    Public Sub UnitChoiceRelabelsTheFovAndWorkingDistance()
+        form.cmbUnits.SelectedIndex = 4
+        Assert.Equal({"ft", "ft", "ft", "ft", "ft"}, {form.lblFOVW.Text, form.lblFOVH.Text, form.lblWD.Text, form.lblFOVWres.Text, form.lblWDres.Text})
+    End Sub
+
+End Class
