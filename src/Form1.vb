@@ -203,6 +203,7 @@ Public Class Form1
     Private Sub btnCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
         GetInputs()
         Calculate()
+        FillTextBoxes()
         FillTable()
     End Sub
 

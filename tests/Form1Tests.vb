@@ -95,4 +95,72 @@ Public Class Form1Tests
         Assert.Equal({"ft", "ft", "ft", "ft", "ft"}, {form.lblFOVW.Text, form.lblFOVH.Text, form.lblWD.Text, form.lblFOVWres.Text, form.lblWDres.Text})
     End Sub
 
+    <Fact>
+    Public Sub CalculateWorksOutTheFocalLengthAndListsTheNearestLenses()
+        form.txtWD.Text = "500"
+        form.txtFOVW.Text = "200"
+        form.btnCalculate.PerformClick()
+
+        Assert.Equal(35.84, CDbl(form.txtFresult.Text), 6)
+        Assert.Equal(500 * 0.007 / 35.84, CDbl(form.txtFOVHresult.Text), 6)
+        Assert.Equal(2.569, CDbl(form.txtLResult.Text), 3)
+        Assert.Equal("1""", form.txtFormatResult.Text)
+        Assert.Equal({"Fixed WD", "35.0mm"}, Row(0).Take(2))
+        Assert.Equal({"Fixed FOV", "35.0mm", "1""", "488.281 mm", "200.000 mm"}, Row(1).Take(5))
+        Assert.Equal({"Exact", "35.8mm"}, Row(2).Take(2))
+        Assert.Equal({"Fixed WD", "50.0mm"}, Row(3).Take(2))
+        Assert.Equal({"Fixed FOV", "50.0mm"}, Row(4).Take(2))
+        Assert.Equal(Color.Red, form.lvOutputs.Items(0).SubItems(4).ForeColor)
+        Assert.Equal("0.098 mm/pel", Row(2)(7))
+    End Sub
+
+    <Fact>
+    Public Sub CalculateWorksOutTheWorkingDistanceInInches()
+        form.cmbUnits.SelectedIndex = 3
+        form.cmbF.SelectedIndex = 10
+        form.txtFOVW.Text = "8"
+        form.btnCalculate.PerformClick()
+
+        Assert.Equal(8 * 25 / 14.336, CDbl(form.txtWDresult.Text), 6)
+        Assert.Equal("25", form.txtFresult.Text)
+        Assert.Equal(1, form.lvOutputs.Items.Count)
+        Assert.Equal({"Exact", "25.0mm", "1""", "13.951 in", "8.000 in"}, Row(0).Take(5))
+    End Sub
+
+    <Fact>
+    Public Sub CalculateWorksOutABlankFovFromTheLens()
+        SelectCamera("OBVODEX515")
+        form.cmbF.SelectedIndex = 8
+        form.txtWD.Text = "500"
+        form.btnCalculate.PerformClick()
+
+        Assert.Equal({"120", "90", "500"}, {form.txtFOVWresult.Text, form.txtFOVHresult.Text, form.txtWDresult.Text})
+    End Sub
+
+    <Fact>
+    Public Sub CalculateDerivesTheCustomPixelCountForTheResolution()
+        form.cmbCCD.SelectedIndex = 0
+        form.txtCCDW.Text = "6.4"
+        form.txtCCDH.Text = "4.8"
+        form.txtPelSize.Text = "8"
+        form.txtFOVW.Text = "200"
+        form.txtWD.Text = "500"
+        form.btnCalculate.PerformClick()
+
+        Assert.Equal("16", form.txtFresult.Text)
+        Assert.Equal("150", form.txtFOVHresult.Text)
+        Assert.Equal("0.250 mm/pel", Row(0)(7))
+    End Sub
+
+    <Fact>
+    Public Sub CalculateTakesBlankOrUnreadableBoxesAsNotGiven()
+        form.cmbCCD.SelectedIndex = 0
+        form.txtCCDW.Text = "abc"
+        form.btnCalculate.PerformClick()
+
+        Assert.Equal("none", form.txtLResult.Text)
+        Assert.Equal("", form.txtWDresult.Text)
+        Assert.Equal("Exact", Row(0)(0))
+    End Sub
+
 End Class
