@@ -902,7 +902,7 @@ Public Class Form1
         text1.Text = auxRotatedRectangle3D.Points.Point1.ToString
         text2.Text = pel1.ToString
 
-        text3.Text = auxRotatedRectangle3D.Points.Point1.ToString
+        text3.Text = auxRotatedRectangle3D.Points.Point2.ToString
         text4.Text = pel2.ToString
 
     End Sub
