@@ -14,11 +14,11 @@ Partial Class SplashScreen
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents lblTitle As System.Windows.Forms.Label
-
     Private Sub InitializeComponent()
         components = New System.ComponentModel.Container
         Me.lblTitle = New System.Windows.Forms.Label()
