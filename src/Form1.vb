@@ -896,7 +896,8 @@ Public Class Form1
         ' draw
         g.Clear(pGraphics.BackColor)
         ' The first corner is repeated to close the outline.
-        g.DrawLines(New Pen(Color.Red), New Point() {pel1, pel2, pel3, pel4, pel1})
+        g.DrawLines(p, New Point() {pel1, pel2, pel3, pel4, pel1})
+        p.Dispose()
 
         'update label
         text1.Text = auxRotatedRectangle3D.Points.Point1.ToString
