@@ -733,6 +733,7 @@ Partial Class Form1
         '
         Me.nudDepth.Location = New System.Drawing.Point(60, 98)
         Me.nudDepth.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.nudDepth.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudDepth.Name = "nudDepth"
         Me.nudDepth.Size = New System.Drawing.Size(80, 20)
         Me.nudDepth.TabIndex = 65

@@ -175,6 +175,8 @@ Public Class Form1Tests
         form.cbUsePerspective.Checked = True
         form.nudAxis.Value = 0
         Assert.Equal("{X=51,Y=124}", form.text2.Text)
+        form.nudDepth.Value = form.nudDepth.Minimum
+        form.nudAxis.Value = 1
     End Sub
 
 End Class
