@@ -13,7 +13,7 @@ Public Class Shape3D
         Z
     End Enum
 
-    Partial Friend Class Point3D
+    Friend Class Point3D
         Public X As Double
         Public Y As Double
         Public Z As Double
@@ -50,11 +50,9 @@ Public Class Shape3D
         ''' The angle is in degrees, and center is the pivot the point turns about.
         ''' </summary>
         Public Sub Rotate(ByVal angle As Double, ByVal axis As AxisEnum, ByVal center As Point3D)
-            Dim p As New Point3D
-
             ' The new coordinates are copied back so this same instance, shared by lines and
             ' rectangles, is the one that moves.
-            p = RotatePoint(Me, angle, axis, center)
+            Dim p As Point3D = RotatePoint(Me, angle, axis, center)
             X = p.X
             Y = p.Y
             Z = p.Z
@@ -105,8 +103,7 @@ Public Class Shape3D
             ' The / operator gives a Double, so odd sums keep the half: (1 + 2) / 2 = 1.5.
             Dim centerX As Double = (Me.Point2.X + Me.Point1.X) / 2
             Dim centerY As Double = (Me.Point2.Y + Me.Point1.Y) / 2
-            Dim centerPt As New PointF(centerX, centerY)
-            Return centerPt
+            Return New PointF(centerX, centerY)
         End Function
 
     End Class
@@ -159,12 +156,11 @@ Public Class Shape3D
             Return New Line(Me.Point1.Project(center, depth), Me.Point2.Project(center, depth))
         End Function
 
-        Private Function GetCenterPoint()
+        Private Function GetCenterPoint() As Point3D
             Dim centerX As Double = (Me.Point2.X + Me.Point1.X) / 2
             Dim centerY As Double = (Me.Point2.Y + Me.Point1.Y) / 2
             Dim centerZ As Double = (Me.Point2.Z + Me.Point1.Z) / 2
-            Dim centerPt As New Point3D(centerX, centerY, centerZ)
-            Return centerPt
+            Return New Point3D(centerX, centerY, centerZ)
         End Function
 
         Public Overrides Function ToString() As String
@@ -368,8 +364,8 @@ Public Class Shape3D
         ''' rotation.
         ''' </summary>
         Private Function GetCenterPoint() As Point3D
-            Dim center As Line3D = New Line3D(Me._points.Point1, Me._points.Point3)
-            Return center.CenterPoint
+            Dim diagonal As Line3D = New Line3D(Me._points.Point1, Me._points.Point3)
+            Return diagonal.CenterPoint
         End Function
 
         ''' <summary>
@@ -377,23 +373,23 @@ Public Class Shape3D
         ''' rotation.
         ''' </summary>
         Private Function GetTopCenterPoint() As Point3D
-            Dim left As Line3D = New Line3D(Me._points.Point1, Me._points.Point2)
-            Return left.CenterPoint
+            Dim top As Line3D = New Line3D(Me._points.Point1, Me._points.Point2)
+            Return top.CenterPoint
         End Function
 
         Private Function GetRightCenterPoint() As Point3D
-            Dim length As Line3D = New Line3D(Me._points.Point2, Me._points.Point3)
-            Return length.CenterPoint
+            Dim right As Line3D = New Line3D(Me._points.Point2, Me._points.Point3)
+            Return right.CenterPoint
         End Function
 
         Private Function GetBottomCenterPoint() As Point3D
-            Dim length As Line3D = New Line3D(Me._points.Point3, Me._points.Point4)
-            Return length.CenterPoint
+            Dim bottom As Line3D = New Line3D(Me._points.Point3, Me._points.Point4)
+            Return bottom.CenterPoint
         End Function
 
         Private Function GetLeftCenterPoint() As Point3D
-            Dim length As Line3D = New Line3D(Me._points.Point4, Me._points.Point1)
-            Return length.CenterPoint
+            Dim left As Line3D = New Line3D(Me._points.Point4, Me._points.Point1)
+            Return left.CenterPoint
         End Function
 
         ' Util 
@@ -420,7 +416,7 @@ Public Class Shape3D
         ''' </summary>
         Private Function GetBounds() As Bounds3D
             Dim result As Bounds3D
-            Dim maxX, maxY, MaxZ As Integer
+            Dim maxX, maxY, maxZ As Integer
             Dim minX As Integer = Math.Min(Me._points.Point1.X, Me._points.Point2.X)
             minX = Math.Min(minX, Me._points.Point3.X)
             minX = Math.Min(minX, Me._points.Point4.X)
@@ -441,30 +437,28 @@ Public Class Shape3D
             maxY = Math.Max(maxY, Me._points.Point3.Y)
             maxY = Math.Max(maxY, Me._points.Point4.Y)
 
-            MaxZ = Math.Max(Me._points.Point1.Z, Me._points.Point2.Z)
-            MaxZ = Math.Max(MaxZ, Me._points.Point3.Z)
-            MaxZ = Math.Max(MaxZ, Me._points.Point4.Z)
+            maxZ = Math.Max(Me._points.Point1.Z, Me._points.Point2.Z)
+            maxZ = Math.Max(maxZ, Me._points.Point3.Z)
+            maxZ = Math.Max(maxZ, Me._points.Point4.Z)
 
             result.MinX = minX
             result.MaxX = maxX
             result.MinY = minY
             result.MaxY = maxY
             result.MinZ = minZ
-            result.MaxZ = MaxZ
+            result.MaxZ = maxZ
 
             Return result
         End Function
 
         Private Function GetBoundingBox() As Rectangle
-            Dim rect As Bounds3D = GetBounds()
+            Dim bounds As Bounds3D = GetBounds()
             ' The +1 counts both edge pixels: MinX 10 and MaxX 20 give a width of 11.
-            Dim r As New Rectangle(rect.MinX, rect.MinY, rect.MaxX - rect.MinX + 1, rect.MaxY - rect.MinY + 1)
-
-            Return r
+            Return New Rectangle(bounds.MinX, bounds.MinY, bounds.MaxX - bounds.MinX + 1, bounds.MaxY - bounds.MinY + 1)
         End Function
 
         Private Function GetBoundingCube() As Cube
-            Dim rect As Bounds3D = GetBounds()
+            Dim bounds As Bounds3D = GetBounds()
 
         End Function
 
@@ -475,16 +469,16 @@ Public Class Shape3D
     ''' is in degrees. Rotating (10, 0, 0) by 90 about Z gives about (0, 10, 0), which is
     ''' clockwise on a screen where Y points down.
     ''' </summary>
-    Friend Shared Function RotatePoint(ByVal pnt As Point3D, ByVal angle As Double, ByVal axis As AxisEnum, ByVal pntRotate As Point3D) As Point3D
+    Friend Shared Function RotatePoint(ByVal pnt As Point3D, ByVal angle As Double, ByVal axis As AxisEnum, ByVal center As Point3D) As Point3D
 
         ' Converts degrees to radians: 90 becomes π / 2.
         angle = angle / 180.0# * Math.PI
 
-        Dim xt As Double = pnt.X - pntRotate.X
+        Dim xt As Double = pnt.X - center.X
         Dim x As Double
-        Dim yt As Double = pnt.Y - pntRotate.Y
+        Dim yt As Double = pnt.Y - center.Y
         Dim y As Double
-        Dim zt As Double = pnt.Z - pntRotate.Z
+        Dim zt As Double = pnt.Z - center.Z
         Dim z As Double
 
         Select Case axis
@@ -517,9 +511,9 @@ Public Class Shape3D
 
         End Select
 
-        xt = x + pntRotate.X
-        yt = y + pntRotate.Y
-        zt = z + pntRotate.Z
+        xt = x + center.X
+        yt = y + center.Y
+        zt = z + center.Z
 
         Return New Shape3D.Point3D(xt, yt, zt)
     End Function
