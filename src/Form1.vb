@@ -11,10 +11,10 @@ Public Class Form1
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
-        Launcher = New SplashScreen()
+        Splash = New SplashScreen()
         ' Shown before InitializeComponent so it is visible while the form builds; Timer1 and
         ' Timer2 fade and close it after Load.
-        Launcher.Show()
+        Splash.Show()
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call
 
@@ -149,7 +149,7 @@ Public Class Form1
     Private p4 As Point
     Private p5 As PointF
 
-    Private Launcher As SplashScreen
+    Private Splash As SplashScreen
 
     'The main entry point for the application.
     <STAThread()> Shared Sub Main()
@@ -186,12 +186,12 @@ Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If Launcher.Opacity <= 0 Then
+        If Splash.Opacity <= 0 Then
             Timer2.Stop()
-            Launcher.Close()
+            Splash.Close()
         Else
             ' Each tick removes 1%, so the fade takes about 100 Timer2 intervals.
-            Launcher.Opacity -= 0.01
+            Splash.Opacity -= 0.01
         End If
 
     End Sub
@@ -626,23 +626,23 @@ Public Class Form1
 
     Private Sub FillTable()
         Dim u As Integer = cmbUnits.SelectedIndex
-        Dim a As String
+        Dim numberFormat As String
         ' The unit suffix becomes literal text in the custom numeric format, e.g. 12.5 shows as
         ' "12.500 mm".
-        a = "##0.000"
+        numberFormat = "##0.000"
         Select Case u
             Case Is = 0
-                a &= " mm"
+                numberFormat &= " mm"
             Case Is = 1
-                a &= " cm"
+                numberFormat &= " cm"
             Case Is = 2
-                a &= " m"
+                numberFormat &= " m"
             Case Is = 3
-                a &= " in"
+                numberFormat &= " in"
             Case Is = 4
-                a &= " ft"
+                numberFormat &= " ft"
             Case Else
-                a = a
+                numberFormat = numberFormat
         End Select
 
         lvOutputs.Items.Clear()
@@ -652,13 +652,13 @@ Public Class Form1
         exactLIVM.BackColor = Color.LightGray
         exactLIVM.SubItems.Add(F.ToString("#0.0mm"))
         exactLIVM.SubItems.Add(txtFormat.Text)
-        exactLIVM.SubItems.Add((ConvertFromMM(u, WD)).ToString(a))
-        exactLIVM.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(a))
-        exactLIVM.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(a))
+        exactLIVM.SubItems.Add((ConvertFromMM(u, WD)).ToString(numberFormat))
+        exactLIVM.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(numberFormat))
+        exactLIVM.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(numberFormat))
         exactLIVM.SubItems.Add(L.ToString("#0.0mm"))
-        exactLIVM.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(a) & "/pel")
+        exactLIVM.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(numberFormat) & "/pel")
 
-        Dim f_l, f_h, wd_l, fov_l, fov_h, res_l As Double
+        Dim f_l, f_h, wd_l, fov_h, fov_w, res_l As Double
 
         ' f_l becomes the largest standard lens below F and f_h the smallest above, with -1
         ' meaning there is none. An exact match sets both to -1, so only the Exact row is listed.
@@ -688,26 +688,25 @@ Public Class Form1
             ' F is replaced by the lower lens here, which is why the Exact row is built above
             ' first; GetInputs re-reads F on the next click.
             F = f_l
-            ' fov_h holds the width FOV and fov_l the height FOV, matching the columns they fill.
-            fov_h = SolveFOV(WD, CCDW, f_l)
-            fov_l = SolveFOV(WD, CCDH, f_l)
+            fov_w = SolveFOV(WD, CCDW, f_l)
+            fov_h = SolveFOV(WD, CCDH, f_l)
             wd_l = SolveWD(FOVW, f_l, CCDW)
-            res_l = SolveRes(fov_h, HPels)
+            res_l = SolveRes(fov_w, HPels)
             wdFixedLIVM = New ListViewItem("Fixed WD")
             ' A sub-item ForeColor only takes effect when UseItemStyleForSubItems is False; red
             ' marks the value that changes for this lens.
             wdFixedLIVM.UseItemStyleForSubItems = False
             wdFixedLIVM.SubItems.Add(f_l.ToString("#0.0mm"))
             wdFixedLIVM.SubItems.Add(txtFormat.Text)
-            wdFixedLIVM.SubItems.Add((ConvertFromMM(u, WD)).ToString(a))
-            Dim lfovw As New ListViewItem.ListViewSubItem(wdFixedLIVM, (ConvertFromMM(u, fov_h)).ToString(a))
+            wdFixedLIVM.SubItems.Add((ConvertFromMM(u, WD)).ToString(numberFormat))
+            Dim lfovw As New ListViewItem.ListViewSubItem(wdFixedLIVM, (ConvertFromMM(u, fov_w)).ToString(numberFormat))
             lfovw.ForeColor = Color.Red
             wdFixedLIVM.SubItems.Add(lfovw)
-            Dim lfovh As New ListViewItem.ListViewSubItem(wdFixedLIVM, (ConvertFromMM(u, fov_l)).ToString(a))
+            Dim lfovh As New ListViewItem.ListViewSubItem(wdFixedLIVM, (ConvertFromMM(u, fov_h)).ToString(numberFormat))
             lfovh.ForeColor = Color.Red
             wdFixedLIVM.SubItems.Add(lfovh)
-            wdFixedLIVM.SubItems.Add(SolveL(CCDW, fov_h, f_l).ToString("#0.0mm"))
-            wdFixedLIVM.SubItems.Add((ConvertFromMM(u, res_l)).ToString(a) & "/pel")
+            wdFixedLIVM.SubItems.Add(SolveL(CCDW, fov_w, f_l).ToString("#0.0mm"))
+            wdFixedLIVM.SubItems.Add((ConvertFromMM(u, res_l)).ToString(numberFormat) & "/pel")
 
             lvOutputs.Items.Add(wdFixedLIVM)
 
@@ -715,14 +714,14 @@ Public Class Form1
             fovFixedLIVM.UseItemStyleForSubItems = False
             fovFixedLIVM.SubItems.Add(f_l.ToString("#0.0mm"))
             fovFixedLIVM.SubItems.Add(txtFormat.Text)
-            Dim lwd As New ListViewItem.ListViewSubItem(fovFixedLIVM, (ConvertFromMM(u, wd_l)).ToString(a))
+            Dim lwd As New ListViewItem.ListViewSubItem(fovFixedLIVM, (ConvertFromMM(u, wd_l)).ToString(numberFormat))
             lwd.ForeColor = Color.Red
             fovFixedLIVM.SubItems.Add(lwd)
-            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(a))
-            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(a))
+            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(numberFormat))
+            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(numberFormat))
             fovFixedLIVM.SubItems.Add(SolveL(CCDW, FOVW, f_l).ToString("#0.0mm"))
             ' The FOV is unchanged in this row, so the Exact resolution still applies.
-            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(a) & "/pel")
+            fovFixedLIVM.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(numberFormat) & "/pel")
             lvOutputs.Items.Add(fovFixedLIVM)
         End If
 
@@ -732,25 +731,25 @@ Public Class Form1
 
         ' These are computed even when f_h is -1; the results are only used inside the check
         ' below.
-        fov_h = SolveFOV(WD, CCDW, f_h)
-        fov_l = SolveFOV(WD, CCDH, f_h)
+        fov_w = SolveFOV(WD, CCDW, f_h)
+        fov_h = SolveFOV(WD, CCDH, f_h)
         wd_l = SolveWD(FOVW, f_h, CCDW)
-        res_l = SolveRes(fov_h, HPels)
+        res_l = SolveRes(fov_w, HPels)
 
         If f_h <> -1 Then
             Dim wdFixedLIVP As New ListViewItem("Fixed WD")
             wdFixedLIVP.UseItemStyleForSubItems = False
             wdFixedLIVP.SubItems.Add(f_h.ToString("#0.0mm"))
             wdFixedLIVP.SubItems.Add(txtFormat.Text)
-            wdFixedLIVP.SubItems.Add((ConvertFromMM(u, WD)).ToString(a))
-            Dim lfovw As New ListViewItem.ListViewSubItem(wdFixedLIVP, (ConvertFromMM(u, fov_h)).ToString(a))
+            wdFixedLIVP.SubItems.Add((ConvertFromMM(u, WD)).ToString(numberFormat))
+            Dim lfovw As New ListViewItem.ListViewSubItem(wdFixedLIVP, (ConvertFromMM(u, fov_w)).ToString(numberFormat))
             lfovw.ForeColor = Color.Red
             wdFixedLIVP.SubItems.Add(lfovw)
-            Dim lfovh As New ListViewItem.ListViewSubItem(wdFixedLIVP, (ConvertFromMM(u, fov_l)).ToString(a))
+            Dim lfovh As New ListViewItem.ListViewSubItem(wdFixedLIVP, (ConvertFromMM(u, fov_h)).ToString(numberFormat))
             lfovh.ForeColor = Color.Red
             wdFixedLIVP.SubItems.Add(lfovh)
-            wdFixedLIVP.SubItems.Add(SolveL(CCDW, fov_h, f_h).ToString("#0.0mm"))
-            wdFixedLIVP.SubItems.Add((ConvertFromMM(u, res_l)).ToString(a) & "/pel")
+            wdFixedLIVP.SubItems.Add(SolveL(CCDW, fov_w, f_h).ToString("#0.0mm"))
+            wdFixedLIVP.SubItems.Add((ConvertFromMM(u, res_l)).ToString(numberFormat) & "/pel")
 
             lvOutputs.Items.Add(wdFixedLIVP)
 
@@ -758,13 +757,13 @@ Public Class Form1
             fovFixedLIVP.UseItemStyleForSubItems = False
             fovFixedLIVP.SubItems.Add(f_h.ToString("#0.0mm"))
             fovFixedLIVP.SubItems.Add(txtFormat.Text)
-            Dim lwd As New ListViewItem.ListViewSubItem(fovFixedLIVP, (ConvertFromMM(u, wd_l)).ToString(a))
+            Dim lwd As New ListViewItem.ListViewSubItem(fovFixedLIVP, (ConvertFromMM(u, wd_l)).ToString(numberFormat))
             lwd.ForeColor = Color.Red
             fovFixedLIVP.SubItems.Add(lwd)
-            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(a))
-            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(a))
+            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, FOVW)).ToString(numberFormat))
+            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, FOVH)).ToString(numberFormat))
             fovFixedLIVP.SubItems.Add(SolveL(CCDW, FOVW, f_h).ToString("#0.0mm"))
-            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(a) & "/pel")
+            fovFixedLIVP.SubItems.Add((ConvertFromMM(u, Resolution)).ToString(numberFormat) & "/pel")
             lvOutputs.Items.Add(fovFixedLIVP)
         End If
 
@@ -779,13 +778,13 @@ Public Class Form1
 
         ' set up my graphics object and pens
         Dim p As New Pen(Color.Red)
-        Dim a As Integer
+        Dim angle As Integer
         Dim ax As Shape3D.AxisEnum
         Dim center3d As Shape3D.Point3D
         p.Width = 2.0
 
         ax = nudAxis.Value
-        a = tbAngle.Value
+        angle = tbAngle.Value
 
         ' create my point objects
         Dim auxOriginalPoint1 As Shape3D.Point3D = New Shape3D.Point3D(p1)
@@ -809,16 +808,16 @@ Public Class Form1
 
         ' rotate my points
         auxRotatedPoint1 = auxOriginalPoint1
-        auxRotatedPoint1.Rotate(a, ax, center3d)
+        auxRotatedPoint1.Rotate(angle, ax, center3d)
 
         auxRotatedPoint2 = auxOriginalPoint2
-        auxRotatedPoint2.Rotate(a, ax, center3d)
+        auxRotatedPoint2.Rotate(angle, ax, center3d)
 
         auxRotatedPoint3 = auxOriginalPoint3
-        auxRotatedPoint3.Rotate(a, ax, center3d)
+        auxRotatedPoint3.Rotate(angle, ax, center3d)
 
         auxRotatedPoint4 = auxOriginalPoint4
-        auxRotatedPoint4.Rotate(a, ax, center3d)
+        auxRotatedPoint4.Rotate(angle, ax, center3d)
 
         'if i want to use perspective
         If cbUsePerspective.Checked Then
@@ -855,7 +854,7 @@ Public Class Form1
 
         ' set up my graphics object and pens
         Dim p As New Pen(Color.Red)
-        Dim a As Integer
+        Dim angle As Integer
         Dim ax As Shape3D.AxisEnum
         Dim center3d As Shape3D.Point3D
         Dim pellist() As Point
@@ -865,7 +864,7 @@ Public Class Form1
 
         ' set up my rotation axis and rotation angle
         ax = nudAxis.Value
-        a = tbAngle.Value
+        angle = tbAngle.Value
 
         ' create a rectangle3D object
         Dim origin3d As PointF = p5 ' origin is in pel coordinates
@@ -877,7 +876,7 @@ Public Class Form1
         ' rotate my rectangle
         Dim auxRotatedRectangle3D As New Shape3D.Rectangle3D
         auxRotatedRectangle3D = rect3d
-        auxRotatedRectangle3D.Rotate(a, ax, center3d)
+        auxRotatedRectangle3D.Rotate(angle, ax, center3d)
 
         ' 2 dimensional projection
         If cbUsePerspective.Checked Then
@@ -908,7 +907,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbAngle.Scroll
+    Private Sub tbAngle_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbAngle.Scroll
 
         txtAngle.Text = tbAngle.Value
         DrawMyRect()

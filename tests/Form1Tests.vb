@@ -167,7 +167,7 @@ Public Class Form1Tests
     Public Sub PerspectiveViewShowsTheRotatedAndProjectedCorners()
         form.nudAxis.Value = 2
         form.tbAngle.Value = 90
-        GetType(Form1).GetMethod("TrackBar1_Scroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.tbAngle, EventArgs.Empty})
+        GetType(Form1).GetMethod("tbAngle_Scroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.tbAngle, EventArgs.Empty})
 
         Assert.Equal("90", form.txtAngle.Text)
         Assert.Equal({"{X=100,Y=50,Z=0}", "{X=100,Y=50}", "{X=100,Y=150,Z=0}", "{X=100,Y=150}"}, {form.text1.Text, form.text2.Text, form.text3.Text, form.text4.Text})
