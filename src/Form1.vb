@@ -10,11 +10,11 @@ Public Class Form1
     Public Sub New()
         MyBase.New()
 
-        'This call is required by the Windows Form Designer.
         Splash = New SplashScreen()
         ' Shown before InitializeComponent so it is visible while the form builds; Timer1 and
         ' Timer2 fade and close it after Load.
         Splash.Show()
+        'This call is required by the Windows Form Designer.
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call
 
@@ -228,7 +228,7 @@ Public Class Form1
                 txtCCDW.Text = ccd.CCDWidth.ToString
                 ' Shown in microns, the reverse of the conversion in GetInputs.
                 txtPelSize.Text = (ccd.PelSize * 1000).ToString
-                txtFormat.Text = CType(ccd, Camera).Format
+                txtFormat.Text = ccd.Format
                 ' Pixel counts come from the camera only for listed sensors; for Custom they are
                 ' derived in CalculateRes.
                 HPels = ccd.HResolution
@@ -631,18 +631,16 @@ Public Class Form1
         ' "12.500 mm".
         numberFormat = "##0.000"
         Select Case u
-            Case Is = 0
+            Case Is = ConversionUnit.millimeters
                 numberFormat &= " mm"
-            Case Is = 1
+            Case Is = ConversionUnit.centimeters
                 numberFormat &= " cm"
-            Case Is = 2
+            Case Is = ConversionUnit.meters
                 numberFormat &= " m"
-            Case Is = 3
+            Case Is = ConversionUnit.inches
                 numberFormat &= " in"
-            Case Is = 4
+            Case Is = ConversionUnit.feet
                 numberFormat &= " ft"
-            Case Else
-                numberFormat = numberFormat
         End Select
 
         lvOutputs.Items.Clear()
@@ -852,7 +850,7 @@ Public Class Form1
     ''' </summary>
     Private Sub DrawMyRect()
 
-        ' set up my graphics object and pens
+        ' set up my pen
         Dim p As New Pen(Color.Red)
         Dim angle As Integer
         Dim ax As Shape3D.AxisEnum
@@ -874,8 +872,7 @@ Public Class Form1
         center3d = New Shape3D.Point3D(rect3d.Points.Point1.X + 25, rect3d.Points.Point1.Y + 25, 50)
 
         ' rotate my rectangle
-        Dim auxRotatedRectangle3D As New Shape3D.Rectangle3D
-        auxRotatedRectangle3D = rect3d
+        Dim auxRotatedRectangle3D As Shape3D.Rectangle3D = rect3d
         auxRotatedRectangle3D.Rotate(angle, ax, center3d)
 
         ' 2 dimensional projection
